@@ -1,0 +1,62 @@
+Imports System.IO
+Public Class Dictionary
+
+    Private Sub btnEnter_Click(sender As Object, e As EventArgs) Handles btnEnter.Click
+
+        ' Stored as "wrong|correct\", the same layout the proofreading split expects.
+        Dim library As String = wrongtext.Text & "|" & correcttext.Text & "\"
+
+        Dim myPath As String = "C:\SMILE_lib\correctionDictionary.txt"
+
+        ' We only record those that is worthy. 
+        If library.Length > 11 Then
+            ' This is a very subtle and tricky detail.
+            ' InStr returns a value of 0 when the selection is not found.
+            If InStr(GlobalVariables.myDictionary, library) = 0 Then
+
+                If Not File.Exists(myPath) Then
+                    Using sw As StreamWriter = File.CreateText(myPath)
+                        sw.WriteLine(library)
+                    End Using
+                End If
+
+                Using sw As StreamWriter = File.AppendText(myPath)
+                    sw.WriteLine(library)
+                End Using
+
+                'Now let's update the wrong value to correct value in doc.
+
+                Dim wordApp As Microsoft.Office.Interop.Word.Application
+                Dim wordS As Microsoft.Office.Interop.Word.Selection
+
+                wordApp = GetObject(, "Word.Application")
+                wordS = wordApp.Selection
+
+                ' Types the correction over the current Word selection.
+                wordS.TypeText(correcttext.Text)
+
+            Else
+                MsgBox("The item is already in your correction dictionary.")
+
+            End If
+
+        Else
+            MsgBox("You either have forgotten to make a selection in your Word document " & vbCr & _
+                   "or the your selection is too short.  Proofreader is reluctant to learn.")
+        End If
+
+
+        ' Runs on every path, so the form always closes.
+        Form.ActiveForm.Close()
+
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+
+        Form.ActiveForm.Close()
+
+
+    End Sub
+
+
+End Class
