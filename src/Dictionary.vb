@@ -6,7 +6,7 @@ Public Class Dictionary
         ' Stored as "wrong|correct\", the same layout the proofreading split expects.
         Dim library As String = wrongtext.Text & "|" & correcttext.Text & "\"
 
-        Dim myPath As String = "C:\SMILE_lib\correctionDictionary.txt"
+        Dim myPath As String = "C:\SMILE_Lib\correctionDictionary.txt"
 
         ' We only record those that is worthy. 
         If library.Length > 11 Then
@@ -46,8 +46,9 @@ Public Class Dictionary
         End If
 
 
-        ' Runs on every path, so the form always closes.
-        Form.ActiveForm.Close()
+        ' Runs on every path, so the form always closes. Me, not the active form: right after a message
+        ' box no window may be active yet under a window manager that activates the next one later.
+        Me.Close()
 
     End Sub
 

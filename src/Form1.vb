@@ -33,8 +33,9 @@ Public Class Form1
 
         Dim termnCondition As String
         ' A form's ToString includes its caption, so an open terms form is found by text;
-        ' proofreading still goes on.
-        For Each user In My.Application.OpenForms
+        ' proofreading still goes on. A copy of the list is walked: under Mono the reminder's message
+        ' box is an open form too.
+        For Each user In My.Application.OpenForms.Cast(Of Form).ToList()
             termnCondition = user.ToString
             If InStr(termnCondition, "Terms and") <> 0 Then
                 MsgBox("Please remember to respond to the Terms and Conditions.")
@@ -59,7 +60,7 @@ Public Class Form1
             wordS = wordApp.Selection
 
             ' Creating a StreamReader to read the dictionary
-            Dim FILE_NAME As String = "C:\SMILE_lib\correctionDictionary.txt"
+            Dim FILE_NAME As String = "C:\SMILE_Lib\correctionDictionary.txt"
             Dim objReader As New System.IO.StreamReader(FILE_NAME)
 
             ' The learn form's duplicate check reads this copy of the list.
@@ -194,7 +195,7 @@ Public Class Form1
         sPath = "C:\SMILE_Lib"
 
         ' The folder and an empty list file are made here so the reader in proofreading finds a
-        ' file; Windows paths ignore case.
+        ' file; proofreading and teaching use this same name.
         If System.IO.Directory.Exists(sPath) Then
         Else
             ' create it if not

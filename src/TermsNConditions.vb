@@ -8,8 +8,8 @@ Public Class TermsNConditions
         ' just shows the message.
         If radioAgree.Checked = True Then
             ActiveForm.Close()
-            ActiveForm.WindowState = FormWindowState.Normal
-            ActiveForm.ShowInTaskbar = True
+            Form1.WindowState = FormWindowState.Normal
+            Form1.ShowInTaskbar = True
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\kalimera", "kalimera", "microsoft default")
         Else
             MsgBox("Please choose ""Agree and proceed"" if you agree and would like to proceed.")
