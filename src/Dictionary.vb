@@ -18,11 +18,11 @@ Public Class Dictionary
                     Using sw As StreamWriter = File.CreateText(myPath)
                         sw.WriteLine(library)
                     End Using
+                Else
+                    Using sw As StreamWriter = File.AppendText(myPath)
+                        sw.WriteLine(library)
+                    End Using
                 End If
-
-                Using sw As StreamWriter = File.AppendText(myPath)
-                    sw.WriteLine(library)
-                End Using
 
                 'Now let's update the wrong value to correct value in doc.
 

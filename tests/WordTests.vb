@@ -72,6 +72,13 @@ Public Class WordTests
                 Assert.Contains("Proofreader is reluctant to learn.", reluctant)
                 Assert.Equal(learned, File.ReadAllText(DictionaryFile))
                 Assert.Equal("recieve teh", wordApp.ActiveDocument.Range().Text)
+
+                ' With the file gone, teaching makes it anew with the entry once.
+                File.Delete(DictionaryFile)
+                wordApp.ActiveDocument.Range().Text = "adress"
+                wordApp.ActiveDocument.Range(0, 6).Select()
+                Assert.Empty(Teach(window, "address"))
+                Assert.Equal("adress|address\" & Environment.NewLine, File.ReadAllText(DictionaryFile))
             End Sub)
     End Sub
 
