@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnLearn.Click
+    Private Sub btnLearn_Click(sender As Object, e As EventArgs) Handles btnLearn.Click
         ' The is going to be for learning series.
         Dim wordApp As Microsoft.Office.Interop.Word.Application
         Dim activeWord As Microsoft.Office.Interop.Word.Selection
@@ -185,7 +185,6 @@ Public Class Form1
         If days > 0 Then
             Application.Exit()
         End If
-        Dim myResult As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\kalimera", "kalimera", Nothing)
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\kalimera", "kalimera", Nothing) Is Nothing Then
             TermsNConditions.Show()
         End If
