@@ -31,13 +31,13 @@ Public Class Form1
     ' 2, This is going to be the proofreading series.
     Private Sub btnProofread_Click(sender As Object, e As EventArgs) Handles btnProofread.Click
 
-        Dim termnCondition As String
+        Dim formText As String
         ' A form's ToString includes its caption, so an open terms form is found by text;
         ' proofreading still goes on. A copy of the list is walked: under Mono the reminder's message
         ' box is an open form too.
-        For Each user In My.Application.OpenForms.Cast(Of Form).ToList()
-            termnCondition = user.ToString
-            If InStr(termnCondition, "Terms and") <> 0 Then
+        For Each openForm In My.Application.OpenForms.Cast(Of Form).ToList()
+            formText = openForm.ToString
+            If InStr(formText, "Terms and") <> 0 Then
                 MsgBox("Please remember to respond to the Terms and Conditions.")
 
             End If
@@ -119,20 +119,20 @@ Public Class Form1
 
             Next
 
-            Dim inAllmatter As String = ""
+            Dim report As String = ""
             If changeTypeErr <> "" And changeType <> "" Then
-                inAllmatter = "<Corrected> " & vbCr & changeType & vbCr & _
-                              "<Are the following phrases correc?>" & vbCr & changeTypeErr
+                report = "<Corrected> " & vbCr & changeType & vbCr & _
+                         "<Are the following phrases correc?>" & vbCr & changeTypeErr
             ElseIf changeTypeErr = "" And changeType <> "" Then
-                inAllmatter = "<Corrected> " & vbCr & changeType
+                report = "<Corrected> " & vbCr & changeType
             ElseIf changeTypeErr <> "" And changeType = "" Then
-                inAllmatter = "<Are the following phrases correct?>" & vbCr & changeTypeErr
+                report = "<Are the following phrases correct?>" & vbCr & changeTypeErr
             Else
-                inAllmatter = ""
+                report = ""
             End If
 
-            If inAllmatter <> "" Then
-                MsgBox(inAllmatter)
+            If report <> "" Then
+                MsgBox(report)
             Else
                 MsgBox("No warning or mistake is found.")
             End If
@@ -145,17 +145,17 @@ Public Class Form1
     End Sub
 
     ' Replaces the text in the document and restores the selection.
-    Private Function docReplaceNReturn(ByRef strOrginal, ByRef strReplacement, ByRef oWord, ByRef mySelection)
+    Private Sub docReplaceNReturn(ByRef strOriginal, ByRef strReplacement, ByRef oWord, ByRef mySelection)
 
         ' You can collapse the first selection range too.
-        Dim iTextLength = mySelection.Range
+        Dim savedRange = mySelection.Range
         ' The range saved above is reselected at the end so the user's selection comes back;
         ' collapsing first keeps Find from being limited to a selected span.
         mySelection.collapse()
 
         ' Performing find and replace.
         mySelection.Find.ClearFormatting()
-        mySelection.Find.Text = strOrginal
+        mySelection.Find.Text = strOriginal
         mySelection.Find.Replacement.Text = strReplacement
         mySelection.Find.Forward = True
         mySelection.Find.MatchCase = True
@@ -165,9 +165,9 @@ Public Class Form1
         mySelection.Find.Execute(, , , , , , , , , , 2)
 
         ' Return the selection.
-        iTextLength.select()
+        savedRange.select()
 
-    End Function
+    End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
 
