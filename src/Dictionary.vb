@@ -4,23 +4,23 @@ Public Class Dictionary
     Private Sub btnEnter_Click(sender As Object, e As EventArgs) Handles btnEnter.Click
 
         ' Stored as "wrong|correct\", the same layout the proofreading split expects.
-        Dim library As String = wrongtext.Text & "|" & correcttext.Text & "\"
+        Dim entry As String = wrongtext.Text & "|" & correcttext.Text & "\"
 
         Dim myPath As String = "C:\SMILE_Lib\correctionDictionary.txt"
 
         ' We only record those that is worthy. 
-        If library.Length > 11 Then
+        If entry.Length > 11 Then
             ' This is a very subtle and tricky detail.
             ' InStr returns a value of 0 when the selection is not found.
-            If InStr(GlobalVariables.myDictionary, library) = 0 Then
+            If InStr(GlobalVariables.myDictionary, entry) = 0 Then
 
                 If Not File.Exists(myPath) Then
                     Using sw As StreamWriter = File.CreateText(myPath)
-                        sw.WriteLine(library)
+                        sw.WriteLine(entry)
                     End Using
                 Else
                     Using sw As StreamWriter = File.AppendText(myPath)
-                        sw.WriteLine(library)
+                        sw.WriteLine(entry)
                     End Using
                 End If
 
