@@ -28,7 +28,7 @@ Public Class Form1
 
     End Sub
 
-    ' 2, This is going to be the proofreading series.
+    ' This is going to be the proofreading series.
     Private Sub btnProofread_Click(sender As Object, e As EventArgs) Handles btnProofread.Click
 
         Dim formText As String
@@ -189,7 +189,7 @@ Public Class Form1
             TermsNConditions.Show()
         End If
 
-        ' Now check if a program folder "SMILE_lib" exists, if not create one at the C directory.
+        ' Now check if a program folder "SMILE_Lib" exists, if not create one at the C directory.
         Dim sPath As String
         sPath = "C:\SMILE_Lib"
 
@@ -198,7 +198,7 @@ Public Class Form1
         If System.IO.Directory.Exists(sPath) Then
         Else
             ' create it if not
-            System.IO.Directory.CreateDirectory("C:\SMILE_Lib")
+            System.IO.Directory.CreateDirectory(sPath)
         End If
 
         ' Next, check if the dictionary file exists, if not, create one.
